@@ -31,7 +31,7 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Protected Overrides Sub OnCellClick(ByVal e As DataGridViewCellEventArgs)
             MyBase.OnCellClick(e)
-            If DisplayLayout.Override.CellClickAction = CellClickAction.EditAndSelectText AndAlso e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then BeginEdit(True)
+            If DisplayLayout.Override.CellClickAction = CellClickAction.EditAndSelectText AndAlso e.RowIndex >= 0 Then BeginEdit(True)
         End Sub
     End Class
 
